@@ -14,13 +14,13 @@ Public Class FormTests
         Directory.Delete(dir, True)
     End Sub
 
-    'makes n pictures of the given colour in dir\folder and returns the folder
-    Private Function Pics(ByVal folder As String, ByVal n As Integer, Optional ByVal c As Color = Nothing) As String
+    'makes n pictures, red and blue in turn, in dir\folder and returns the folder
+    Private Function Pics(ByVal folder As String, ByVal n As Integer) As String
         Dim p As String = Path.Combine(dir, folder)
         Directory.CreateDirectory(p)
         For i As Integer = 1 To n
             Using b As New Bitmap(1600, 1200), g As Graphics = Graphics.FromImage(b)
-                g.Clear(c)
+                g.Clear(If(i Mod 2 = 1, Color.Red, Color.Blue))
                 b.Save(Path.Combine(p, "p" & i & ".jpg"), Imaging.ImageFormat.Jpeg)
             End Using
         Next
@@ -132,5 +132,75 @@ Public Class FormTests
         Assert.Equal({Path.Combine(p, "p2.jpg")}, Directory.GetFiles(p))
         Assert.Equal(1, f.PicsPanel.Controls.Count)
         Assert.Equal(Path.Combine(p, "p2.jpg"), Thumb(0).source)
+    End Sub
+
+    'fills To and Subject in the mail dialog of the checked pictures and presses Send;
+    'returns the error box that it showed, if any
+    Private Function Mail(ByVal [to] As String, ByVal subject As String) As Form
+        Dim err As Form = Nothing
+        Answer(AddressOf f.bMail.PerformClick, Sub(d)
+                                                   Dim m As fMail = CType(d, fMail)
+                                                   m.tTo.Text = [to]
+                                                   m.tSubject.Text = subject
+                                                   err = Answer(AddressOf m.bSend.PerformClick, Ok)
+                                                   If m.Visible Then Cancel(m)
+                                               End Sub)
+        Return err
+    End Function
+
+    <Fact>
+    Public Sub MailSendsCheckedPictures()
+        Dim box As String = Path.Combine(Environment.GetEnvironmentVariable("MAILDIR"), "new")
+        Pics("a", 2)
+        Browse("a")
+        Thumb(0).fName.Checked = True
+        Thumb(1).fName.Checked = True
+        Dim subject As String = Guid.NewGuid.ToString
+        Dim before As Integer = Directory.GetFiles(box).Length
+        Assert.Null(Mail("friend@example.com", subject))
+        Dim sent As String() = Directory.GetFiles(box)
+        Assert.Equal(before + 1, sent.Length)
+        Dim msg As String = ""
+        For Each x As String In sent
+            If File.ReadAllText(x).Contains(subject) Then msg = File.ReadAllText(x)
+        Next
+        Assert.Contains("To: friend@example.com", msg)
+        Dim parts = Text.RegularExpressions.Regex.Matches(msg, "attachment; filename=\S+\s+([A-Za-z0-9+/=\s]+)")
+        Assert.Equal(2, parts.Count)
+        For Each x As Text.RegularExpressions.Match In parts
+            Using img As Image = Image.FromStream(New MemoryStream(Convert.FromBase64String(x.Groups(1).Value)))
+                Assert.Equal(Imaging.ImageFormat.Jpeg, img.RawFormat)
+                Assert.Equal(New Size(640, 480), img.Size)
+            End Using
+        Next
+
+        Assert.NotNull(Mail("", subject))
+        Assert.Equal(sent.Length, Directory.GetFiles(box).Length)
+    End Sub
+
+    Private Function Centre(ByVal img As Image) As Color
+        Return CType(img, Bitmap).GetPixel(img.Width \ 2, img.Height \ 2)
+    End Function
+
+    <Fact>
+    Public Sub SlideShowShowsEachPictureInTurn()
+        Pics("a", 2)
+        Browse("a")
+        f.bSlideShow.PerformClick()
+        Dim s As fSlideShow = CType(Application.OpenForms(1), fSlideShow)
+        Assert.Equal(Centre(Thumb(0).PictureBox1.Image), Centre(s.PictureBox1.Image))
+        Dim shown As Image = s.PictureBox1.Image
+        s.Timer1.Interval = 10
+        Do While s.PictureBox1.Image Is shown
+            Application.DoEvents()
+        Loop
+        Assert.Equal(Centre(Thumb(1).PictureBox1.Image), Centre(s.PictureBox1.Image))
+    End Sub
+
+    <Fact>
+    Public Sub SlideShowWithoutFilesSaysSo()
+        Start()
+        Assert.NotNull(Answer(AddressOf f.bSlideShow.PerformClick, Ok))
+        Assert.Equal(1, Application.OpenForms.Count)
     End Sub
 End Class
