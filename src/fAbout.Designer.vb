@@ -32,19 +32,19 @@ Partial Class fAbout
         '
         Me.lName.Location = New System.Drawing.Point(12, 12)
         Me.lName.Name = "lName"
-        Me.lName.Size = New System.Drawing.Size(268, 20)
+        Me.lName.Size = New System.Drawing.Size(320, 20)
         '
         'lLimit
         '
         Me.lLimit.Location = New System.Drawing.Point(12, 40)
         Me.lLimit.Name = "lLimit"
-        Me.lLimit.Size = New System.Drawing.Size(268, 20)
+        Me.lLimit.Size = New System.Drawing.Size(320, 20)
         Me.lLimit.Text = "This version shows the first 10 pictures of a folder."
         '
         'bOK
         '
         Me.bOK.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.bOK.Location = New System.Drawing.Point(205, 70)
+        Me.bOK.Location = New System.Drawing.Point(257, 70)
         Me.bOK.Name = "bOK"
         Me.bOK.Size = New System.Drawing.Size(75, 24)
         Me.bOK.Text = "OK"
@@ -52,7 +52,7 @@ Partial Class fAbout
         'fAbout
         '
         Me.AcceptButton = Me.bOK
-        Me.ClientSize = New System.Drawing.Size(292, 106)
+        Me.ClientSize = New System.Drawing.Size(344, 106)
         Me.Controls.Add(Me.lName)
         Me.Controls.Add(Me.lLimit)
         Me.Controls.Add(Me.bOK)
