@@ -188,13 +188,16 @@ Public Class FormTests
         Browse("a")
         f.bSlideShow.PerformClick()
         Dim s As fSlideShow = CType(Application.OpenForms(1), fSlideShow)
-        Assert.Equal(Centre(Thumb(0).PictureBox1.Image), Centre(s.PictureBox1.Image))
-        Dim shown As Image = s.PictureBox1.Image
         s.Timer1.Interval = 10
-        Do While s.PictureBox1.Image Is shown
-            Application.DoEvents()
-        Loop
-        Assert.Equal(Centre(Thumb(1).PictureBox1.Image), Centre(s.PictureBox1.Image))
+        AddHandler s.Timer1.Tick, Sub() s.Timer1.Stop()
+        'the first, the second after a tick, and the first again after the last
+        For i As Integer = 0 To 2
+            Assert.Equal(Centre(Thumb(i Mod 2).PictureBox1.Image), Centre(s.PictureBox1.Image))
+            s.Timer1.Start()
+            Do While s.Timer1.Enabled
+                Application.DoEvents()
+            Loop
+        Next
     End Sub
 
     <Fact>
