@@ -20,7 +20,7 @@ Public Class fMail
 
         ' Server, port and sender come from the config file. On an error the dialog stays open.
         Try
-            Using m As New MailMessage
+            Using m As New MailMessage, c As New SmtpClient
                 m.To.Add(tTo.Text)
                 m.Subject = tSubject.Text
                 m.Body = tMessage.Text
@@ -30,7 +30,6 @@ Public Class fMail
                     m.Attachments.Add(New Attachment(y))
                 Next
 
-                Dim c As New SmtpClient
                 c.Send(m)
             End Using
             Close()
