@@ -79,13 +79,20 @@ Public Class Form1
     ''' </summary>
     Function isAnyFileInto(ByVal x As String) As Boolean
         'return true if any file in folder or subfolder
-        'current directory
-        If Directory.GetFiles(x, "*.jpg").Length > 0 Then Return True
+        'current directory; a folder that may not be read counts as empty
+        Try
+            If Directory.GetFiles(x, "*.jpg").Length > 0 Then Return True
+        Catch ex As UnauthorizedAccessException
+            Return False
+        End Try
 
         'just one and a half level
         Dim y As String
         For Each y In Directory.GetDirectories(x)
-            If Directory.GetFiles(y, "*.jpg").Length > 0 Then Return True
+            Try
+                If Directory.GetFiles(y, "*.jpg").Length > 0 Then Return True
+            Catch ex As UnauthorizedAccessException
+            End Try
         Next
 
         Return False

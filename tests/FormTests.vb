@@ -80,7 +80,11 @@ Public Class FormTests
         Pics("a", 1)
         Pics(Path.Combine("b", "c"), 1)
         Directory.CreateDirectory(Path.Combine(dir, "empty"))
+        'a folder that may not be read (tests/run takes root's right to read any folder away)
+        Dim locked As String = Directory.CreateDirectory(Path.Combine(dir, "b", "locked")).FullName
+        Diagnostics.Process.Start("chmod", "0 " & locked).WaitForExit()
         Start()
+        Diagnostics.Process.Start("chmod", "700 " & locked).WaitForExit()
         Assert.Equal(dir, f.folder.Text)
         Assert.Equal(1, f.TreeView1.Nodes.Count)
         Dim names As New List(Of String)
