@@ -40,7 +40,7 @@ Public Class Form1
             'to add treenode in treeview
 
             '1st Level
-            myTreenode = New TreeNode(Path.GetFileNameWithoutExtension(folder.Text), majPath(folder.Text))
+            myTreenode = New TreeNode(New DirectoryInfo(folder.Text).Name, majPath(folder.Text))
             myTreenode.Tag = folder.Text
             .Nodes.Add(myTreenode)
         End With
@@ -116,7 +116,10 @@ Public Class Form1
 
     Public Sub majPics()
 
-        'to clear pics
+        'to clear pics, releasing the old ones
+        For i As Integer = PicsPanel.Controls.Count - 1 To 0 Step -1
+            PicsPanel.Controls(i).Dispose()
+        Next
         PicsPanel.Controls.Clear()
 
         Dim x As String
@@ -202,7 +205,7 @@ Public Class Form1
                 'show preview
                 PictureBox1.Image = getPic(srcPreview, PictureBox1.Width, PictureBox1.Height, False)
             Catch ex As Exception
-
+                PictureBox1.Image = Nothing
             End Try
 
         End If
@@ -317,6 +320,7 @@ Public Class Form1
                 Try
                     Kill(x.source)
                     PicsPanel.Controls.Remove(x)
+                    x.Dispose()
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -390,6 +394,7 @@ Public Class Form1
 
         Dim f As New fAbout
         f.ShowDialog()
+        f.Dispose()
 
     End Sub
 
