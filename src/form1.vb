@@ -2,7 +2,7 @@ Imports System.IO
 Public Class Form1
 
     Private currentPath As String
-    Private srcpreview As String = ""
+    Private srcPreview As String = ""
 
     <STAThread()> _
     Public Shared Sub Main()
